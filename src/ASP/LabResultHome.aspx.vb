@@ -9,6 +9,7 @@ Imports System.Object
 Namespace ASP
 Public Class labresult_labresulthome_aspx
     Inherits Global.LR_LabResultHome
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
