@@ -24,8 +24,9 @@ start_db() {
         install -d -o postgres -g postgres "$DATA/pg"
         runuser -u postgres -- "$PG_BIN/initdb" -D "$DATA/pg" -A trust -U postgres >/dev/null
     fi
-    runuser -u postgres -- "$PG_BIN/pg_ctl" -D "$DATA/pg" -l "$DATA/pg/server.log" -w \
-        -o "-p $PG_PORT -k $DATA/pg -c listen_addresses=127.0.0.1" start >/dev/null
+    runuser -u postgres -- "$PG_BIN/pg_ctl" -D "$DATA/pg" status >/dev/null ||
+        runuser -u postgres -- "$PG_BIN/pg_ctl" -D "$DATA/pg" -l "$DATA/pg/server.log" -w \
+            -o "-p $PG_PORT -k $DATA/pg -c listen_addresses=127.0.0.1" start >/dev/null
     if [ -z "$(psql -h 127.0.0.1 -p "$PG_PORT" -U postgres -tAc "SELECT 1 FROM pg_database WHERE datname = 'cas'")" ]; then
         psql -h 127.0.0.1 -p "$PG_PORT" -U postgres -qc "CREATE ROLE cas LOGIN PASSWORD 'cas'" -c "CREATE DATABASE cas OWNER cas"
         psql -h 127.0.0.1 -p "$PG_PORT" -U cas -d cas -q -v ON_ERROR_STOP=1 -f "$SRC/Database/schema.sql"
@@ -57,6 +58,7 @@ stop() {
 
 case "${1:-start}" in
     start)
+        stop
         build
         start_db
         start_site
@@ -66,6 +68,7 @@ case "${1:-start}" in
         stop
         ;;
     test)
+        stop
         build
         dotnet build "$ROOT/tests/Tests.vbproj" -nologo -v q
         trap stop EXIT
