@@ -124,7 +124,7 @@ Public Class Browser
         End If
         If changes IsNot Nothing Then
             For Each change In changes
-                Dim key As String = If(change.Key.Contains("$") OrElse change.Key.StartsWith("__") OrElse change.Key = "radsearch", change.Key, Prefix & change.Key)
+                Dim key As String = If(change.Key.StartsWith("ctl00$") OrElse change.Key.StartsWith("__") OrElse change.Key = "radsearch", change.Key, Prefix & change.Key)
                 If change.Value Is Nothing Then fields.Remove(key) Else fields(key) = change.Value
             Next
         End If
