@@ -482,7 +482,7 @@ Public Class LR_LabResultHome
                     _genFun.RunScript(Me, "ShowError('Warning','No Data Found');", False)
                     For i As Integer = 0 To RptPendingDetails.Items.Count - 1
                         Dim chkcollect As HtmlInputCheckBox = RptPendingDetails.Items(i).FindControl("chkcollect")
-                        chkcollect.Checked = False
+                        If chkcollect IsNot Nothing Then chkcollect.Checked = False
                     Next
                     RptPendingDetails.DataSource = DtPending
                     RptPendingDetails.DataBind()
