@@ -156,7 +156,7 @@ Public Class Browser
             Cast(Of Match)().Select(Function(m) Attr(m.Value, "value")).ToList()
     End Function
 
-    ''' <summary>The form names of the row check boxes of a repeater, and which are ticked.</summary>
+    ''' <summary>Whether each row's check box of a repeater is ticked, in order.</summary>
     Public Function Ticks(ByVal repeater As String) As List(Of Boolean)
         Return Regex.Matches(Html, "<input\b[^>]*name=""" & Regex.Escape(Prefix & repeater) & "\$ctl\d+\$chkcollect""[^>]*>").
             Cast(Of Match)().Select(Function(m) Attr(m.Value, "checked") IsNot Nothing).ToList()
