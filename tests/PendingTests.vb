@@ -79,6 +79,8 @@ Public Class PendingTests
     <Fact>
     Public Sub PatientItems_TickThePackage_OrTheItemsWithout_AndGoBack()
         Dim b As Browser = Browser.SignedIn(_ho, _user)
+        ' An asynchronous postback renews only what stands inside the panel's div.
+        Assert.Contains("id=""ctl00_DoctorContentPlaceHolder_hidTabParam""", b.Panel())
         Open(b, "PK1")
         Assert.Empty(Requests(b))
         Assert.Equal({_khan, _khan, _khan}, b.Column("RptPatientBills", "hidpatno"))

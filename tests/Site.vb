@@ -162,6 +162,17 @@ Public Class Browser
             Cast(Of Match)().Select(Function(m) Attr(m.Value, "checked") IsNot Nothing).ToList()
     End Function
 
+    ''' <summary>UpdatePanel1's div as a browser reads it: from its start tag to the end tag that balances it.</summary>
+    Public Function Panel() As String
+        Dim start As Integer = Html.IndexOf("<div id=""ctl00_DoctorContentPlaceHolder_UpdatePanel1""")
+        Dim depth As Integer = 0
+        For Each tag As Match In Regex.Matches(Html.Substring(start), "<(/?)div\b")
+            depth += If(tag.Groups(1).Value = "", 1, -1)
+            If depth = 0 Then Return Html.Substring(start, tag.Index)
+        Next
+        Return Html.Substring(start)
+    End Function
+
     Public Function Shows(ByVal message As String) As Boolean
         Return Html.Contains("ShowError('Warning','" & message & "')") OrElse Html.Contains("ShowError('Info','" & message & "')")
     End Function
