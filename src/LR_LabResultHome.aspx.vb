@@ -41,7 +41,7 @@ Public Class LR_LabResultHome
             End If
 
             Dur = New LabResultBLL().GetHospitalDuration(Session("HoCode"))
-            Durinmin = Dur
+            Durinmin = Val(Dur)
             If Dur <> "" Then
                 Dur = (CInt(Dur) / 60)
             End If
@@ -119,7 +119,7 @@ Public Class LR_LabResultHome
             strring += "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>"
             For Each drs As DataRow In DtProcSatus.Select("", "NSC_DESC")
                 If hdnNSCode.Value <> "" Then
-                    If hdnNSCode.Value.Contains(drs("NS_CODE").ToString()) Then
+                    If hdnNSCode.Value.Contains("'" & drs("NS_CODE").ToString() & "'") Then
                         str_selected_cls = " class='Active' "
                         chk = " checked='checked' "
                     Else
@@ -293,13 +293,14 @@ Public Class LR_LabResultHome
                     If CBool(NoOfRows1) Then
 
                         _genFun.RunScript(Me, "ShowError('Info','Data saved successfully')", False)
-                        LoadIpSampleCollectionPendingList(StrType)
+                        LoadIpSampleCollectionPendingList(hidReqType.Value)
                     Else
                         _genFun.RunScript(Me, "ShowError('Error','Error on save')", False)
                     End If
                 End If
             Catch ex As Exception
                 _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+                _genFun.RunScript(Me, "ShowError('Error','Error on save')", False)
             End Try
         End If
 
@@ -320,52 +321,52 @@ Public Class LR_LabResultHome
         Dim sersample As String = hidsersample.Value.Replace("'", "''")
         Dim sersele As String = ""
         Dim Prioritysele As String = ""
-        Select Case StrType
+        Select Case hidReqType.Value
             Case "Present"
-                Prioritysele = "[TIMEINDICATION] > 0 AND [TIMEINDICATION] < " & Dur & ""
+                Prioritysele = "[TIMEINDICATION] > 0 AND [TIMEINDICATION] < " & Durinmin & ""
             Case "Pending"
-                Prioritysele = "[TIMEINDICATION] > " & Dur & ""
+                Prioritysele = "[TIMEINDICATION] > " & Durinmin & ""
             Case Else
                 Prioritysele = ""
         End Select
         If serpatid.Trim.Length > 0 Then
             If Prioritysele.Trim.Length > 0 Then
-                sersele = Prioritysele & "AND [PT_NO] = '" & serpatid & "' "
+                sersele = sersele & " AND [PT_NO] = '" & serpatid & "' "
             Else
                 sersele = sersele & "AND [PT_NO] = '" & serpatid & "' "
             End If
         End If
         If serpatname.Trim.Length > 0 Then
             If Prioritysele.Trim.Length > 0 Then
-                sersele = Prioritysele & "AND [PTC_PTNAME] LIKE '%" & serpatname & "%' "
+                sersele = sersele & " AND [PTC_PTNAME] LIKE '%" & serpatname & "%' "
             Else
                 sersele = sersele & " AND [PTC_PTNAME] LIKE '%" & serpatname & "%' "
             End If
         End If
         If serdoctor.Trim.Length > 0 Then
             If Prioritysele.Trim.Length > 0 Then
-                sersele = Prioritysele & "AND [DOC_NAME]LIKE '%" & serdoctor & "%' "
+                sersele = sersele & " AND [DOC_NAME]LIKE '%" & serdoctor & "%' "
             Else
                 sersele = sersele & " AND [DOC_NAME]LIKE '%" & serdoctor & "%' "
             End If
         End If
         If serNStations.Trim.Length > 0 Then
             If Prioritysele.Trim.Length > 0 Then
-                sersele = Prioritysele & "AND [NS_CODE] in (" & serNStations & ") "
+                sersele = sersele & " AND [NS_CODE] in (" & serNStations & ") "
             Else
                 sersele = sersele & "AND [NS_CODE] in (" & serNStations & ") "
             End If
         End If
         If serpick <> "0" Then
             If Prioritysele.Trim.Length > 0 Then
-                sersele = Prioritysele & "AND [USC_PICKUPUSERCODE] = '" & serpick & "' "
+                sersele = sersele & " AND [USC_PICKUPUSERCODE] = '" & serpick & "' "
             Else
                 sersele = sersele & " AND [USC_PICKUPUSERCODE] = '" & serpick & "' "
             End If
         End If
         If sersample.Trim.Length > 0 Then
             If Prioritysele.Trim.Length > 0 Then
-                sersele = Prioritysele & "AND [SM_CODE] = '" & sersample & "' "
+                sersele = sersele & " AND [SM_CODE] = '" & sersample & "' "
             Else
                 sersele = sersele & " AND [SM_CODE] = '" & sersample & "' "
             End If
@@ -376,7 +377,7 @@ Public Class LR_LabResultHome
         If DtItemDetails.Rows.Count > 0 Then
             dtItem = DtItemDetails.Clone
             If sersele.Trim.Length > 0 Then
-                sersele = sersele.Remove(0, 4)
+                sersele = If(Prioritysele.Trim.Length > 0, Prioritysele & " " & sersele, sersele.Remove(0, 4))
                 drs = DtItemDetails.Select(sersele, SortExpression)
                 If drs.Count > 0 Then
                     dtItem = drs.CopyToDataTable()
@@ -690,7 +691,7 @@ Public Class LR_LabResultHome
             DtTable = DtPending.Clone()
             Dim IsSelected As Boolean = False
             If Not IsNothing(dr) Then
-                DtTable = dr.CopyToDataTable()
+                If dr.Count > 0 Then DtTable = dr.CopyToDataTable()
                 DtTable.Columns.Add("CheckStatus")
                 'CheckStatus to when user selects request items on the list
                 If PkCode.Trim.Length > 0 Then

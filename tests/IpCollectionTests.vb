@@ -49,6 +49,17 @@ Public Class IpCollectionTests
         Assert.Equal("4", b.Text("divtotReq"))
     End Sub
 
+    <Fact>
+    Public Sub List_HospitalWithoutDuration_CountsDueItemsPending()
+        Dim ho As String = NewHospital(120, 2)
+        Sql("DELETE FROM hospital_parameter WHERE ho_code = @p0", ho)
+        Dim r As Integer = NewRequest(ho, _smith, "IP", 30, ho & "A")
+        NewItem(r, "GLU")
+        Dim b As Browser = Browser.SignedIn(ho, NewUser(ho, "IPCOLLECTION_PENDING_LIST"))
+        Assert.Equal({Item(r, "GLU")}, Rows(b))
+        Assert.Equal({"1", "0", "1"}, {b.Text("divtotReq"), b.Text("divpresentreq"), b.Text("divPendingReq")})
+    End Sub
+
     Private Function Search(ByVal b As Browser, ByVal field As String, ByVal value As String) As List(Of String)
         Dim fields As New Dictionary(Of String, String) From {
             {"txtserpatid", ""}, {"txtserpatname", ""}, {"txtserdoctor", ""}, {"hdnNSCode", ""}, {"selserpick", "0"}, {"hidsersample", ""}}

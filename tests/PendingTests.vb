@@ -91,4 +91,13 @@ Public Class PendingTests
         Assert.Empty(b.Ticks("RptPatientBills"))
         Assert.Equal(4, Requests(b).Count)
     End Sub
+
+    <Fact>
+    Public Sub PatientItems_ResultedSinceTheListLoaded_ShowsNone()
+        Dim b As Browser = Browser.SignedIn(_ho, _user)
+        Sql("UPDATE lab_request_item SET result_status = 'R' WHERE pr_slno = @p0", _today)
+        Open(b, "PK1")
+        Assert.Equal(Net.HttpStatusCode.OK, b.Response.StatusCode)
+        Assert.Empty(b.Column("RptPatientBills", "hidpatno"))
+    End Sub
 End Class

@@ -23,11 +23,11 @@ Namespace Cylaza.Sysatro.CAS.Core
 
         ''' <summary>Each requested procedure of the hospital's in-patient lab requests whose sample is not collected yet.
         ''' TIMEINDICATION is the minutes since the sample fell due (its pick-up time, else the request time); SampleStatus
-        ''' is Present while 0 &lt; TIMEINDICATION &lt; the hospital's duration, Pending beyond it, All while not yet due.</summary>
+        ''' is Present while 0 &lt; TIMEINDICATION &lt; the hospital's duration (0 where it has none), Pending beyond it, All while not yet due.</summary>
         Public Function GetIPSampleCollectionPendingList(ByVal hoCode As String) As DataTable
             Return DataAccess.GetTable(
-                "SELECT l.*, CASE WHEN l.""TIMEINDICATION"" > 0 AND l.""TIMEINDICATION"" < h.sample_duration_min THEN 'Present' " &
-                "WHEN l.""TIMEINDICATION"" > h.sample_duration_min THEN 'Pending' ELSE 'All' END AS ""SampleStatus"" FROM (" &
+                "SELECT l.*, CASE WHEN l.""TIMEINDICATION"" > 0 AND l.""TIMEINDICATION"" < coalesce(h.sample_duration_min, 0) THEN 'Present' " &
+                "WHEN l.""TIMEINDICATION"" > coalesce(h.sample_duration_min, 0) THEN 'Pending' ELSE 'All' END AS ""SampleStatus"" FROM (" &
                 "SELECT r.pr_slno AS ""PR_SLNO"", r.pt_no AS ""PT_NO"", p.ptc_ptname AS ""PTC_PTNAME"", p.ptc_pttype AS ""PTC_PTTYPE"", " &
                 "i.pd_code AS ""PD_CODE"", pd.pdc_desc AS ""PDC_DESC"", r.do_code AS ""DO_CODE"", d.doc_name AS ""DOC_NAME"", " &
                 "r.ns_code AS ""NS_CODE"", ns.nsc_desc AS ""NSC_DESC"", r.bd_code AS ""BD_CODE"", b.bdc_no AS ""BDC_NO"", " &
@@ -39,7 +39,7 @@ Namespace Cylaza.Sysatro.CAS.Core
                 "LEFT JOIN nursing_station ns ON ns.ns_code = r.ns_code LEFT JOIN bed b ON b.bd_code = r.bd_code " &
                 "LEFT JOIN container c ON c.ppc_code = pd.ppc_code LEFT JOIN sample_type s ON s.sm_code = pd.sm_code " &
                 "WHERE r.ho_code = @ho AND r.ptc_type = 'IP' AND i.sample_collected = 'N') l " &
-                "JOIN hospital_parameter h ON h.ho_code = @ho ORDER BY l.""PR_SLNO"", l.""PD_CODE""",
+                "LEFT JOIN hospital_parameter h ON h.ho_code = @ho ORDER BY l.""PR_SLNO"", l.""PD_CODE""",
                 New NpgsqlParameter("ho", hoCode))
         End Function
 
