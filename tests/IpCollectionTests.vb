@@ -1,6 +1,6 @@
 Imports System.Net.Http
 
-''' <summary>Jobs 2, 3, 4 and 9: the IP sample collection list, its filters, search and save, and the patient number.</summary>
+''' <summary>The IP sample collection list, its filters, search and save, and the patient number.</summary>
 Public Class IpCollectionTests
     Private ReadOnly _ho As String = NewHospital(120, 2)
     Private ReadOnly _user As String = NewUser(_ho, "IPCOLLECTION_PENDING_LIST")

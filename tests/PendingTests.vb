@@ -1,4 +1,4 @@
-''' <summary>Jobs 5 to 8: the pending requisitions by type and date, refresh, and one patient's pending items.</summary>
+''' <summary>The pending requisitions by type and date, refresh, and one patient's pending items.</summary>
 Public Class PendingTests
     Private ReadOnly _ho As String = NewHospital(120, 2)
     Private ReadOnly _user As String = NewUser(_ho, "PENDING_REQUISITION_LIST")

@@ -1,4 +1,4 @@
-''' <summary>Job 1: sign in and open the page; the menu rights choose the view.</summary>
+''' <summary>Signing in and opening the page; the menu rights choose the view.</summary>
 Public Class SignInTests
     <Fact>
     Public Sub NoSession_GoesToSignIn()
