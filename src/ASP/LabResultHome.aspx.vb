@@ -4,7 +4,6 @@ Imports System.Web
 Imports System.Web.Services
 Imports System.Globalization
 Imports System.Web.Script.Serialization
-Imports System.Object
 
 Namespace ASP
 Public Class labresult_labresulthome_aspx
@@ -1964,8 +1963,8 @@ Public Class labresult_labresulthome_aspx
         parser.AddParsedSubObject(totalReqCount)
         Dim ipStatus As System.Web.UI.HtmlControls.HtmlGenericControl = Me.__BuildControlIpStatusbar()
         parser.AddParsedSubObject(ipStatus)
-        Dim inhouseRadio As System.Web.UI.HtmlControls.HtmlInputRadioButton = Me.__BuildControlradinhp()
-        parser.AddParsedSubObject(inhouseRadio)
+        Dim highPriorityRadio As System.Web.UI.HtmlControls.HtmlInputRadioButton = Me.__BuildControlradinhp()
+        parser.AddParsedSubObject(highPriorityRadio)
         Dim saveButton As System.Web.UI.WebControls.Button = Me.__BuildControlbtSave()
         parser.AddParsedSubObject(saveButton)
         Dim pendingStatus As System.Web.UI.HtmlControls.HtmlGenericControl = Me.__BuildControlPendingStatusBar()
