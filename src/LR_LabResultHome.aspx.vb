@@ -36,7 +36,7 @@ Public Class LR_LabResultHome
                 End If
                 'Getting role permissions-- End
 
-                If Len(hdnNSCode.Value) = 0 Then FillProcedures()
+                If Len(hdnNSCode.Value) = 0 Then FillNursingStations()
                 _genFun.RunScript(Me, "$('#btnNurseOk').click();", True)
             End If
 
@@ -91,33 +91,26 @@ Public Class LR_LabResultHome
             _genFun.RunScript(Me, "SetButtonColor();", False)
             _genFun.RunScript(Me, "Clicktd();", False)
         Catch ex As Exception
-            Dim GenFun As New GenFunction()
-            GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 #Region "Load Nurse Stations"
-    Sub FillProcedures()
-        Dim gen As New GenFunction()
-        Dim DtProcSatus As New DataTable
-        Dim strring As String
+    Sub FillNursingStations()
+        Dim DtNursingStations As DataTable
+        Dim strHtml As String
         Dim str_selected_cls As String
         Dim chk As String
-        strring = ""
+        strHtml = ""
         str_selected_cls = ""
         chk = ""
-        strring = ""
-        str_selected_cls = ""
-        DtProcSatus.Clear()
         Dim h As Integer = 0
 
-        Dim CF As New LabResultBLL()
-        DtProcSatus = New LabResultBLL().GetNursingStationList("", Session("HoCode").ToString())
-        Dim aaa As String = hdnNSCode.Value
-        If DtProcSatus.Rows.Count > 0 Then
-            strring = "<ul style='padding:0px;margin-top:0px;min-width:230px !important'><span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'><input type='checkbox' id='ChkAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Nursing Stations</span> <img id='imgNurseClose' src='../Img/whiteclose.png' title='Close' class='BoxClose' style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>"
+        DtNursingStations = New LabResultBLL().GetNursingStationList("", Session("HoCode").ToString())
+        If DtNursingStations.Rows.Count > 0 Then
+            strHtml = "<ul style='padding:0px;margin-top:0px;min-width:230px !important'><span style='line-height: 18px;margin-left:0px;width:100%;box-sizing:border-box;margin-top: 0px;' class='DocSelTitle'><input type='checkbox' id='ChkAll' runat='server' style='float: left;margin-right: 19px;left:6px;top:2px'/>Change Nursing Stations</span> <img id='imgNurseClose' src='../Img/whiteclose.png' title='Close' class='BoxClose' style='background: rgb(100, 93, 93);opacity: unset;width: 14px;background: rgb(211, 71, 27);top:6px; height: 14px;padding:3px;margin-right: 0px;margin-top:18px;'>"
 
-            strring += "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>"
-            For Each drs As DataRow In DtProcSatus.Select("", "NSC_DESC")
+            strHtml += "<div style='width:100%;box-sizing:border-box;max-height:265px;margin-bottom:5px;overflow-y:auto'>"
+            For Each drs As DataRow In DtNursingStations.Select("", "NSC_DESC")
                 If hdnNSCode.Value <> "" Then
                     If hdnNSCode.Value.Contains("'" & drs("NS_CODE").ToString() & "'") Then
                         str_selected_cls = " class='Active' "
@@ -133,21 +126,21 @@ Public Class LR_LabResultHome
 
                 h = h + 1
 
-                strring = strring + "<li data-Nscode=" & drs("NS_CODE") & "><a style='width:100% !important;box-sizing:border-box;height:30px;' href='#' " & str_selected_cls & "><input type='checkbox' " & chk & " id=chkProcedure" & h.ToString & " style='float: left;margin-right: 19px;top: 3px;'/>" & Trim(StrConv(Trim(drs("NSC_DESC")), VbStrConv.ProperCase)) & "</a></li>"
+                strHtml = strHtml + "<li data-Nscode=" & drs("NS_CODE") & "><a style='width:100% !important;box-sizing:border-box;height:30px;' href='#' " & str_selected_cls & "><input type='checkbox' " & chk & " id=chkProcedure" & h.ToString & " style='float: left;margin-right: 19px;top: 3px;'/>" & Trim(StrConv(Trim(drs("NSC_DESC")), VbStrConv.ProperCase)) & "</a></li>"
             Next
-            strring += "</ul>"
+            strHtml += "</ul>"
 
-            strring += "<div style='width:100%;box-sizing:border-box;text-align:center;background-color: #f1f1f1;'>"
+            strHtml += "<div style='width:100%;box-sizing:border-box;text-align:center;background-color: #f1f1f1;'>"
 
-            strring += "<input type='button' class='NewButton' id='btnNurseOk' value='OK' runat='server' style='width: 55px;margin-left: 0px !important;margin-top: 5px;margin-bottom: 5px;'/>"
-            strring += "<input type='button' class='NewButton' id='btnNurseClose' value='Cancel' runat='server' style='width: 55px;margin-left: 4px' />"
-            strring += "</div>"
-            divNurseStationSel.InnerHtml = strring
+            strHtml += "<input type='button' class='NewButton' id='btnNurseOk' value='OK' runat='server' style='width: 55px;margin-left: 0px !important;margin-top: 5px;margin-bottom: 5px;'/>"
+            strHtml += "<input type='button' class='NewButton' id='btnNurseClose' value='Cancel' runat='server' style='width: 55px;margin-left: 4px' />"
+            strHtml += "</div>"
+            divNurseStationSel.InnerHtml = strHtml
 
 
         Else
             divNurseStationSel.InnerHtml = ""
-            gen.RunScript(Me, "$('#divNurseStationSel').hide();", True)
+            _genFun.RunScript(Me, "$('#divNurseStationSel').hide();", True)
         End If
     End Sub
 #End Region
@@ -425,7 +418,7 @@ Public Class LR_LabResultHome
             divvvipReq.InnerText = 0
             _genFun.RunScript(Me, "hidCallForSample();", False)
         End If
-        FillProcedures()
+        FillNursingStations()
     End Sub
 #End Region
 
