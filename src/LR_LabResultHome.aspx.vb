@@ -205,38 +205,38 @@ Public Class LR_LabResultHome
 
             Case "Present"
                 SearchExpression = "[TIMEINDICATION] > 0 AND [TIMEINDICATION] < " & CInt(Durinmin) & ""
-                Dim kr = DtRequestItems.Select(SearchExpression, SortExpression)
-                If Not IsNothing(kr) Then
-                    If kr.Count > 0 Then
-                        RptItemDetails.DataSource = kr
+                Dim drs = DtRequestItems.Select(SearchExpression, SortExpression)
+                If Not IsNothing(drs) Then
+                    If drs.Count > 0 Then
+                        RptItemDetails.DataSource = drs
                         RptItemDetails.DataBind()
                     Else
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
-                        RptItemDetails.DataSource = kr
+                        RptItemDetails.DataSource = drs
                         RptItemDetails.DataBind()
                     End If
                 End If
             Case "Pending"
                 SearchExpression = "[TIMEINDICATION] > " & CInt(Durinmin) & ""
-                Dim kr = DtRequestItems.Select(SearchExpression, SortExpression)
-                If Not IsNothing(kr) Then
-                    If kr.Count > 0 Then
-                        RptItemDetails.DataSource = kr
+                Dim drs = DtRequestItems.Select(SearchExpression, SortExpression)
+                If Not IsNothing(drs) Then
+                    If drs.Count > 0 Then
+                        RptItemDetails.DataSource = drs
                         RptItemDetails.DataBind()
                     Else
-                        RptItemDetails.DataSource = kr
+                        RptItemDetails.DataSource = drs
                         RptItemDetails.DataBind()
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                     End If
                 End If
             Case "HP"
-                Dim kr = DtRequestItems.Select("[PRC_PRIORITY]='H'", SortExpression)
-                If Not IsNothing(kr) Then
-                    If kr.Count > 0 Then
-                        RptItemDetails.DataSource = kr
+                Dim drs = DtRequestItems.Select("[PRC_PRIORITY]='H'", SortExpression)
+                If Not IsNothing(drs) Then
+                    If drs.Count > 0 Then
+                        RptItemDetails.DataSource = drs
                         RptItemDetails.DataBind()
                     Else
-                        RptItemDetails.DataSource = kr
+                        RptItemDetails.DataSource = drs
                         RptItemDetails.DataBind()
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                     End If
@@ -247,17 +247,17 @@ Public Class LR_LabResultHome
         End Select
 
         divtotReq.InnerText = DtRequestItems.Rows.Count
-        Dim kra = DtRequestItems.Select("[TIMEINDICATION] > 0 AND [TIMEINDICATION] < " & CInt(Durinmin) & "", SortExpression)
-        divpresentreq.InnerText = kra.Count
-        Dim krb = DtRequestItems.Select("[TIMEINDICATION] > " & CInt(Durinmin) & "", SortExpression)
-        divPendingReq.InnerText = krb.Count
-        Dim krc = DtRequestItems.Select("[PRC_PRIORITY]='H'", SortExpression)
-        divHpReq.InnerText = krc.Count
-        Dim krd = DtRequestItems.Select("[PTC_PTTYPE]='VI'", SortExpression)
-        divvipReq.InnerText = krd.Count
+        Dim presentRows = DtRequestItems.Select("[TIMEINDICATION] > 0 AND [TIMEINDICATION] < " & CInt(Durinmin) & "", SortExpression)
+        divpresentreq.InnerText = presentRows.Count
+        Dim pendingRows = DtRequestItems.Select("[TIMEINDICATION] > " & CInt(Durinmin) & "", SortExpression)
+        divPendingReq.InnerText = pendingRows.Count
+        Dim hpRows = DtRequestItems.Select("[PRC_PRIORITY]='H'", SortExpression)
+        divHpReq.InnerText = hpRows.Count
+        Dim vipRows = DtRequestItems.Select("[PTC_PTTYPE]='VI'", SortExpression)
+        divvipReq.InnerText = vipRows.Count
         divvipReq.Style.Remove("display")
-        Dim kre = DtRequestItems.Select("[PTC_PTTYPE]='VV'", SortExpression)
-        divvvipReq.InnerText = kre.Count
+        Dim vvipRows = DtRequestItems.Select("[PTC_PTTYPE]='VV'", SortExpression)
+        divvvipReq.InnerText = vvipRows.Count
         _genFun.RunScript(Me, "hidCallForSample();", False)
     End Sub
 
@@ -281,15 +281,12 @@ Public Class LR_LabResultHome
                         ListLabDto.Add(LabDto)
                     End If
                 Next i
-                Dim NoOfRows1 As Object = New LabResultBLL().SaveIPSampleCollection(ListLabDto)
-                If TypeOf (NoOfRows1) Is Boolean Then
-                    If CBool(NoOfRows1) Then
+                If New LabResultBLL().SaveIPSampleCollection(ListLabDto) Then
 
-                        _genFun.RunScript(Me, "ShowError('Info','Data saved successfully')", False)
-                        LoadIpSampleCollectionPendingList(hidReqType.Value)
-                    Else
-                        _genFun.RunScript(Me, "ShowError('Error','Error on save')", False)
-                    End If
+                    _genFun.RunScript(Me, "ShowError('Info','Data saved successfully')", False)
+                    LoadIpSampleCollectionPendingList(hidReqType.Value)
+                Else
+                    _genFun.RunScript(Me, "ShowError('Error','Error on save')", False)
                 End If
             Catch ex As Exception
                 _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
@@ -391,20 +388,20 @@ Public Class LR_LabResultHome
             divtotReq.InnerText = dtItem.Rows.Count
             Dim st As String
             st = "[TIMEINDICATION] > 0 AND [TIMEINDICATION] < " & CInt(Durinmin) & ""
-            Dim krd = dtItem.Select(st, SortExpression)
-            divpresentreq.InnerText = krd.Count
+            Dim presentRows = dtItem.Select(st, SortExpression)
+            divpresentreq.InnerText = presentRows.Count
             st = "[TIMEINDICATION] > " & CInt(Durinmin) & ""
-            Dim kre = dtItem.Select(st, SortExpression)
-            divPendingReq.InnerText = kre.Count
+            Dim pendingRows = dtItem.Select(st, SortExpression)
+            divPendingReq.InnerText = pendingRows.Count
             st = "[PRC_PRIORITY]='H'"
-            Dim krg = dtItem.Select(st, SortExpression)
-            divHpReq.InnerText = krg.Count
+            Dim hpRows = dtItem.Select(st, SortExpression)
+            divHpReq.InnerText = hpRows.Count
             st = "[PTC_PTTYPE]='VI'"
-            Dim krh = dtItem.Select(st, SortExpression)
-            divvipReq.InnerText = krh.Count
+            Dim vipRows = dtItem.Select(st, SortExpression)
+            divvipReq.InnerText = vipRows.Count
             st = "[PTC_PTTYPE]='VV'"
-            Dim kri = dtItem.Select(st, SortExpression)
-            divvvipReq.InnerText = kri.Count
+            Dim vvipRows = dtItem.Select(st, SortExpression)
+            divvvipReq.InnerText = vvipRows.Count
             _genFun.RunScript(Me, "hidCallForSample();", False)
         Else
             _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
@@ -485,16 +482,16 @@ Public Class LR_LabResultHome
                 Dim drs As DataRow() = DtPending.Select("[PTC_TYPE]='IP'")
                 If Not IsNothing(drs) Then
                     If drs.Count > 0 Then
-                        Dim dtIP As DataTable = drs.CopyToDataTable()
+                        Dim dtFiltered As DataTable = drs.CopyToDataTable()
                         RptPendingDetails.DataSource = drs
                         RptPendingDetails.DataBind()
-                        Dim hphere As Integer = dtIP.Select("[PRC_PRIORITY]='H'").Count
-                        Dim vvipcount As Integer = dtIP.Select("[PTTYPE]='VV'").Count
-                        Dim vipcount As Integer = dtIP.Select("[PTTYPE]='VI'").Count
+                        Dim hphere As Integer = dtFiltered.Select("[PRC_PRIORITY]='H'").Count
+                        Dim vvipcount As Integer = dtFiltered.Select("[PTTYPE]='VV'").Count
+                        Dim vipcount As Integer = dtFiltered.Select("[PTTYPE]='VI'").Count
                         HPCount.InnerHtml = hphere
                         Me.VVIPCount.InnerText = vvipcount
                         Me.VIPCount.InnerText = vipcount
-                        Me.ViewState("PendingTable") = dtIP
+                        Me.ViewState("PendingTable") = dtFiltered
                     Else
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                         RptPendingDetails.DataSource = drs
@@ -505,16 +502,16 @@ Public Class LR_LabResultHome
                 Dim drs As DataRow() = DtPending.Select("[PTC_TYPE]='OP'")
                 If Not IsNothing(drs) Then
                     If drs.Count > 0 Then
-                        Dim dtIP As DataTable = drs.CopyToDataTable()
+                        Dim dtFiltered As DataTable = drs.CopyToDataTable()
                         RptPendingDetails.DataSource = drs
                         RptPendingDetails.DataBind()
-                        Dim hphere As Integer = dtIP.Select("[PRC_PRIORITY]='H'").Count
-                        Dim vvipcount As Integer = dtIP.Select("[PTTYPE]='VV'").Count
-                        Dim vipcount As Integer = dtIP.Select("[PTTYPE]='VI'").Count
+                        Dim hphere As Integer = dtFiltered.Select("[PRC_PRIORITY]='H'").Count
+                        Dim vvipcount As Integer = dtFiltered.Select("[PTTYPE]='VV'").Count
+                        Dim vipcount As Integer = dtFiltered.Select("[PTTYPE]='VI'").Count
                         HPCount.InnerHtml = hphere
                         Me.VVIPCount.InnerText = vvipcount
                         Me.VIPCount.InnerText = vipcount
-                        Me.ViewState("PendingTable") = dtIP
+                        Me.ViewState("PendingTable") = dtFiltered
                     Else
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                         RptPendingDetails.DataSource = drs
@@ -525,16 +522,16 @@ Public Class LR_LabResultHome
                 Dim drs As DataRow() = DtPending.Select("[PTC_INHOUSE] <> 'N'")
                 If Not IsNothing(drs) Then
                     If drs.Count > 0 Then
-                        Dim dtIP As DataTable = drs.CopyToDataTable()
+                        Dim dtFiltered As DataTable = drs.CopyToDataTable()
                         RptPendingDetails.DataSource = drs
                         RptPendingDetails.DataBind()
-                        Dim hphere As Integer = dtIP.Select("[PRC_PRIORITY]='H'").Count
-                        Dim vvipcount As Integer = dtIP.Select("[PTTYPE]='VV'").Count
-                        Dim vipcount As Integer = dtIP.Select("[PTTYPE]='VI'").Count
+                        Dim hphere As Integer = dtFiltered.Select("[PRC_PRIORITY]='H'").Count
+                        Dim vvipcount As Integer = dtFiltered.Select("[PTTYPE]='VV'").Count
+                        Dim vipcount As Integer = dtFiltered.Select("[PTTYPE]='VI'").Count
                         HPCount.InnerHtml = hphere
                         Me.VVIPCount.InnerText = vvipcount
                         Me.VIPCount.InnerText = vipcount
-                        Me.ViewState("PendingTable") = dtIP
+                        Me.ViewState("PendingTable") = dtFiltered
                     Else
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                         RptPendingDetails.DataSource = drs
@@ -545,16 +542,16 @@ Public Class LR_LabResultHome
                 Dim drs As DataRow() = DtPending.Select("[PRC_PRIORITY] = 'H'")
                 If Not IsNothing(drs) Then
                     If drs.Count > 0 Then
-                        Dim dtIP As DataTable = drs.CopyToDataTable()
+                        Dim dtFiltered As DataTable = drs.CopyToDataTable()
                         RptPendingDetails.DataSource = drs
                         RptPendingDetails.DataBind()
-                        Dim hphere As Integer = dtIP.Select("[PRC_PRIORITY]='H'").Count
-                        Dim vvipcount As Integer = dtIP.Select("[PTTYPE]='VV'").Count
-                        Dim vipcount As Integer = dtIP.Select("[PTTYPE]='VI'").Count
+                        Dim hphere As Integer = dtFiltered.Select("[PRC_PRIORITY]='H'").Count
+                        Dim vvipcount As Integer = dtFiltered.Select("[PTTYPE]='VV'").Count
+                        Dim vipcount As Integer = dtFiltered.Select("[PTTYPE]='VI'").Count
                         HPCount.InnerHtml = hphere
                         Me.VVIPCount.InnerText = vvipcount
                         Me.VIPCount.InnerText = vipcount
-                        Me.ViewState("PendingTable") = dtIP
+                        Me.ViewState("PendingTable") = dtFiltered
                     Else
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                         RptPendingDetails.DataSource = drs
@@ -565,16 +562,16 @@ Public Class LR_LabResultHome
                 Dim drs As DataRow() = DtPending.Select("[PTTYPE] ='VV'")
                 If Not IsNothing(drs) Then
                     If drs.Count > 0 Then
-                        Dim dtIP As DataTable = drs.CopyToDataTable()
+                        Dim dtFiltered As DataTable = drs.CopyToDataTable()
                         RptPendingDetails.DataSource = drs
                         RptPendingDetails.DataBind()
-                        Dim hphere As Integer = dtIP.Select("[PRC_PRIORITY]='H'").Count
-                        Dim vvipcount As Integer = dtIP.Select("[PTTYPE]='VV'").Count
-                        Dim vipcount As Integer = dtIP.Select("[PTTYPE]='VI'").Count
+                        Dim hphere As Integer = dtFiltered.Select("[PRC_PRIORITY]='H'").Count
+                        Dim vvipcount As Integer = dtFiltered.Select("[PTTYPE]='VV'").Count
+                        Dim vipcount As Integer = dtFiltered.Select("[PTTYPE]='VI'").Count
                         HPCount.InnerHtml = hphere
                         Me.VVIPCount.InnerText = vvipcount
                         Me.VIPCount.InnerText = vipcount
-                        Me.ViewState("PendingTable") = dtIP
+                        Me.ViewState("PendingTable") = dtFiltered
                     Else
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                         RptPendingDetails.DataSource = drs
@@ -585,16 +582,16 @@ Public Class LR_LabResultHome
                 Dim drs As DataRow() = DtPending.Select("[PTTYPE] = 'VI'")
                 If Not IsNothing(drs) Then
                     If drs.Count > 0 Then
-                        Dim dtIP As DataTable = drs.CopyToDataTable()
+                        Dim dtFiltered As DataTable = drs.CopyToDataTable()
                         RptPendingDetails.DataSource = drs
                         RptPendingDetails.DataBind()
-                        Dim hphere As Integer = dtIP.Select("[PRC_PRIORITY]='H'").Count
-                        Dim vvipcount As Integer = dtIP.Select("[PTTYPE]='VV'").Count
-                        Dim vipcount As Integer = dtIP.Select("[PTTYPE]='VI'").Count
+                        Dim hphere As Integer = dtFiltered.Select("[PRC_PRIORITY]='H'").Count
+                        Dim vvipcount As Integer = dtFiltered.Select("[PTTYPE]='VV'").Count
+                        Dim vipcount As Integer = dtFiltered.Select("[PTTYPE]='VI'").Count
                         HPCount.InnerHtml = hphere
                         Me.VVIPCount.InnerText = vvipcount
                         Me.VIPCount.InnerText = vipcount
-                        Me.ViewState("PendingTable") = dtIP
+                        Me.ViewState("PendingTable") = dtFiltered
                     Else
                         _genFun.RunScript(Me, "ShowError('Warning','No data found');", False)
                         RptPendingDetails.DataSource = drs
@@ -680,8 +677,7 @@ Public Class LR_LabResultHome
             Dim searchexpression As String
             searchexpression = "[PT_NO] = '" & Ptno.Trim() & "'"
             Dim dr As DataRow() = DtPending.Select(searchexpression)
-            Dim DtTable As New DataTable
-            DtTable = DtPending.Clone()
+            Dim DtTable As DataTable = DtPending.Clone()
             Dim IsSelected As Boolean = False
             If Not IsNothing(dr) Then
                 If dr.Count > 0 Then DtTable = dr.CopyToDataTable()
